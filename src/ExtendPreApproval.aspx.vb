@@ -216,6 +216,9 @@ Public Class NS_DailyVisitEntry
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("TpaName")) Then
                 divLbl_TpaName.InnerText = dtpreappReqList.Rows(0).Item("TpaName")
                 Me.ViewState("tpaname") = dtpreappReqList.Rows(0).Item("TpaName")
+            Else
+                divLbl_TpaName.InnerText = ""
+                Me.ViewState("tpaname") = ""
             End If
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("DoctorName")) Then
                 divLbl_DoctorName.InnerText = dtpreappReqList.Rows(0).Item("DoctorName")
