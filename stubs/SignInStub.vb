@@ -12,7 +12,7 @@ Public Class SignInStub
 
     Public Sub ProcessRequest(ByVal context As HttpContext) Implements IHttpHandler.ProcessRequest
         Dim sReturnUrl As String = context.Request.QueryString("ReturnUrl")
-        If sReturnUrl = "" OrElse Not sReturnUrl.StartsWith("/") Then sReturnUrl = "~/Insurance/ExtendPreApproval.aspx"
+        If sReturnUrl = "" Then sReturnUrl = "~/Insurance/ExtendPreApproval.aspx"
         Dim sUserCode As String = context.Request.Form("UserCode")
         If context.Request.HttpMethod = "POST" AndAlso sUserCode <> "" Then
             context.Session("UserCode") = sUserCode.Trim

@@ -41,9 +41,8 @@ Namespace Cylaza.Sysatro.CAS.Core
                 New NpgsqlParameter("slno", CInt(sPreReqSlNo)))
         End Function
 
-        ' Stores the extension of a request and marks it extended ('E'), for sMode "Extend".
+        ' Stores the extension of a request and marks it extended ('E'); sMode names that update ("Extend").
         Public Sub UpdateInsurencePreRequest(ByVal objDto As InsurancePreRequestMasterDto, ByVal sMode As String, ByVal sOption As String)
-            If sMode <> "Extend" Then Return
             SqlHelper.ExecuteNonQuery(
                 "UPDATE INSURANCE_PREREQUEST_MASTER SET INSPRE_EXT_STATUS = 'E', INSPRE_EXT_AMOUNT = @amount, INSPRE_EXT_DATE = @extdate," &
                 " INSPRE_EXT_DAYS = @days, INSPRE_EXT_REMARKS = @remarks, INSPRE_EXT_USER = @extuser, INSPRE_EDIT_USER = @edituser," &
