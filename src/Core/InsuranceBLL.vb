@@ -23,17 +23,15 @@ Namespace Cylaza.Sysatro.CAS.Core
             Return "0." & New String("0"c, iDecimal)
         End Function
 
-        ' The requests made from dtFrom to dtTo (Date.MinValue: no bound), with sStatus where it is given,
-        ' and the caller's own SQL filter (on IPM and PM) appended as it is.
-        Public Function GetInsurancePreRequestList(ByVal dtFrom As DateTime, ByVal dtTo As DateTime, ByVal sStatus As String, ByVal sFilter As String) As DataTable
+        ' The requests made from dtFrom to dtTo (Date.MinValue: no bound), with the caller's own SQL filter
+        ' (on IPM and PM) appended as it is.
+        Public Function GetInsurancePreRequestList(ByVal dtFrom As DateTime, ByVal dtTo As DateTime, ByVal sOption As String, ByVal sFilter As String) As DataTable
             Return SqlHelper.ExecuteDataTable(PreRequestQuery &
                 " WHERE (@fromdate::date IS NULL OR IPM.INSPRE_REQ_DATE >= @fromdate::date)" &
-                " AND (@todate::date IS NULL OR IPM.INSPRE_REQ_DATE <= @todate::date)" &
-                " AND (@status = '' OR IPM.INSPRE_STATUS = @status) " & sFilter &
+                " AND (@todate::date IS NULL OR IPM.INSPRE_REQ_DATE <= @todate::date) " & sFilter &
                 " ORDER BY IPM.INSPRE_REQ_DATE, IPM.INSPRE_SLNO",
                 New NpgsqlParameter("fromdate", If(dtFrom = DateTime.MinValue, CObj(DBNull.Value), dtFrom.Date)),
-                New NpgsqlParameter("todate", If(dtTo = DateTime.MinValue, CObj(DBNull.Value), dtTo.Date)),
-                New NpgsqlParameter("status", sStatus))
+                New NpgsqlParameter("todate", If(dtTo = DateTime.MinValue, CObj(DBNull.Value), dtTo.Date)))
         End Function
 
         Public Function GetInsurancePreRequest(ByVal sPreReqSlNo As String) As DataTable
