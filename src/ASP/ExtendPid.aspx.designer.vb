@@ -194,7 +194,7 @@ Namespace ASP
             Dim target As Label = CType(sender, Label)
             Dim Container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             If Me.Page.GetDataItem() IsNot Nothing Then
-                target.Text = Global.System.Convert.ToString(Me.Eval("PatientName"), Global.System.Globalization.CultureInfo.CurrentCulture)
+                target.Text = Global.System.Web.HttpUtility.HtmlEncode(Global.System.Convert.ToString(Me.Eval("PatientName"), Global.System.Globalization.CultureInfo.CurrentCulture))
             End If
         End Sub
 

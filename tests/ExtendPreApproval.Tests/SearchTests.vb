@@ -16,6 +16,18 @@ Public Class SearchTests
     End Sub
 
     <Fact>
+    Public Sub ANameWithAngleBracketsShowsAsItIsStored()
+        Site.ExecuteSql("INSERT INTO PATIENT_MASTER VALUES ('000107', 'SUNIL <JR> VARMA', 'IP');" &
+            "INSERT INTO INSURANCE_PREREQUEST_MASTER (INSPRE_SLNO, INSPRE_PT_NO, INSPRE_INS_SLNO, INSPRE_REQ_DATE, INSPRE_STATUS)" &
+            " VALUES (8, '000107', 1, '2026-12-12', 'A')")
+        Using browser As New Browser
+            browser.SignIn()
+            browser.Search("varma")
+            Assert.Contains(">SUNIL &lt;JR&gt; VARMA</span>", browser.GridRow(8))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DatesBoundTheListOnBothEnds()
         Using browser As New Browser
             browser.SignIn()
