@@ -211,7 +211,9 @@ Public Class NS_DailyVisitEntry
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("InsDesc")) Then
                 divLbl_InsComp.InnerText = dtpreappReqList.Rows(0).Item("InsDesc")
                 Me.ViewState("insurancename") = dtpreappReqList.Rows(0).Item("InsDesc")
-
+            Else
+                divLbl_InsComp.InnerText = ""
+                Me.ViewState("insurancename") = ""
             End If
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("TpaName")) Then
                 divLbl_TpaName.InnerText = dtpreappReqList.Rows(0).Item("TpaName")
@@ -222,28 +224,43 @@ Public Class NS_DailyVisitEntry
             End If
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("DoctorName")) Then
                 divLbl_DoctorName.InnerText = dtpreappReqList.Rows(0).Item("DoctorName")
+            Else
+                divLbl_DoctorName.InnerText = ""
             End If
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("PolicyName")) Then
                 divLbl_PolicyName.InnerText = dtpreappReqList.Rows(0).Item("PolicyName")
+            Else
+                divLbl_PolicyName.InnerText = ""
             End If
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("PolicyNo")) Then
                 divLbl_PolicyNo.InnerText = dtpreappReqList.Rows(0).Item("PolicyNo")
+            Else
+                divLbl_PolicyNo.InnerText = ""
             End If
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("PreReqAmnt")) Then
                 divLbl_ReqAmnt.InnerText = Format(Val(dtpreappReqList.Rows(0).Item("PreReqAmnt")), hdndecimal.Value)
-
+            Else
+                divLbl_ReqAmnt.InnerText = ""
             End If
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("PreReqDate")) Then
                 divLbl_ReqDate.InnerText = dtpreappReqList.Rows(0).Item("PreReqDate")
+            Else
+                divLbl_ReqDate.InnerText = ""
             End If
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("NoOfDays")) Then
                 divLbl_NoOfDays.InnerText = dtpreappReqList.Rows(0).Item("NoOfDays")
+            Else
+                divLbl_NoOfDays.InnerText = ""
             End If
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("ApprDate")) Then
                 divLbl_AppDate0.InnerText = dtpreappReqList.Rows(0).Item("ApprDate")
+            Else
+                divLbl_AppDate0.InnerText = ""
             End If
             If Not IsDBNull(dtpreappReqList.Rows(0).Item("ApprAmnt")) Then
                 divLbl_ApprAmount.InnerText = Format(Val(dtpreappReqList.Rows(0).Item("ApprAmnt")), hdndecimal.Value)
+            Else
+                divLbl_ApprAmount.InnerText = ""
             End If
 
             divDetails.Visible = True

@@ -34,6 +34,22 @@ Public Class OpenRequestTests
     End Sub
 
     <Fact>
+    Public Sub ARequestWithoutDoctorOrPolicyShowsNoneOfTheOneOpenedBefore()
+        Site.ExecuteSql("INSERT INTO INSURANCE_PREREQUEST_MASTER (INSPRE_SLNO, INSPRE_PT_NO, INSPRE_INS_SLNO, INSPRE_REQ_DATE, INSPRE_STATUS)" &
+            " VALUES (10, '000105', 1, '2026-12-14', 'A')")
+        Using browser As New Browser
+            browser.SignIn()
+            browser.Search("meera")
+            browser.OpenRequest(7)
+            browser.Back()
+            browser.OpenRequest(10)
+            Assert.Equal("", browser.Detail("Doctor", "divLbl_DoctorName"))
+            Assert.Equal("", browser.Detail("Policy No", "divLbl_PolicyNo"))
+            Assert.Equal("", browser.Detail("Approved Amount", "divLbl_ApprAmount"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExtendedRequestSaysAlreadyExtendedAndStaysClosed()
         Using browser As New Browser
             browser.SignIn()
