@@ -480,6 +480,7 @@ Public Class NS_DailyVisitEntry
                                 If tempDtInsurance.Rows(i)("EMAILREQ").ToString = "N" Then
                                     mMailMessage1.Dispose()
                                 Else
+                                    mMailMessage1 = New MailMessage With {.IsBodyHtml = True}
                                     mMailMessage1.Subject = " Extend Pre Approval Requested Details  - " + divLbl_PatientName.InnerText
                                     mMailMessage1.Body = MailBody1
                                     mMailMessage1.From = New System.Net.Mail.MailAddress(_hospitaldto.flashmail)
@@ -506,6 +507,8 @@ Public Class NS_DailyVisitEntry
 
                                         smtpmail.Port = _hospitaldto.smtpport
                                         smtpmail.Send(mMailMessage1)
+                                        mMailMessage1.Dispose()
+                                        smtpmail.Dispose()
                                     End If
                                 End If
                             Else
@@ -533,6 +536,7 @@ Public Class NS_DailyVisitEntry
                                 If tempDtInsurance.Rows(i)("EMAILREQ").ToString = "N" Then
                                     mMailMessage1.Dispose()
                                 Else
+                                    mMailMessage1 = New MailMessage With {.IsBodyHtml = True}
                                     mMailMessage1.Subject = " Extend Pre Approval Requested Details   - " + divLbl_PatientName.InnerText
                                     mMailMessage1.Body = MailBody1
                                     mMailMessage1.From = New System.Net.Mail.MailAddress(_hospitaldto.flashmail)
@@ -559,6 +563,8 @@ Public Class NS_DailyVisitEntry
 
                                         smtpmail.Port = _hospitaldto.smtpport
                                         smtpmail.Send(mMailMessage1)
+                                        mMailMessage1.Dispose()
+                                        smtpmail.Dispose()
                                     End If
                                 End If
                             Else
