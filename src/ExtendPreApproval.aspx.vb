@@ -322,7 +322,7 @@ Public Class NS_DailyVisitEntry
                     ExtDate = DateTime.Today
                 End If
             End If
-            If objGen.ConvertToDate(txtExtndDate.Text, ObjDto.ExtDate, "dd/MM/yyyy") = False Then
+            If txtExtndDate.Text <> "" AndAlso objGen.ConvertToDate(txtExtndDate.Text, ObjDto.ExtDate, "dd/MM/yyyy") = False Then
                 Me.RunScript("ShowError('Warning','Enter Valid  Date');")
                 txtExtndDate.Focus()
                 Exit Sub
