@@ -449,7 +449,7 @@ Public Class NS_DailyVisitEntry
                 mMailMessage1.IsBodyHtml = True
                 mMailMessage2.IsBodyHtml = True
 
-                MailBody1 = Replace(MailBody1, "[Head]", mMailMessage1.Subject)
+                MailBody1 = Replace(MailBody1, "[Head]", HttpUtility.HtmlEncode(" Extend Pre Approval Requested Details - " + divLbl_PatientName.InnerText))
 
                 MailBody1 = Replace(MailBody1, "[INSURANCE]", _hospitaldto.HospitalName)
                 MailBody1 = Replace(MailBody1, "[INSURANCEADDRESS]", _hospitaldto.HospitalAddress1 + ", " + _hospitaldto.HospitalAddress2 + _hospitaldto.HospitalAddress3 + ", " + _hospitaldto.HospitalAddress4)
