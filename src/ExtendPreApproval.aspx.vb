@@ -361,7 +361,7 @@ Public Class NS_DailyVisitEntry
                 End If
                 If _hospitaldto.flashmail = "" Then
                     _hospitaldto.flashmail = "mailer@hospital.example"
-                    _hospitaldto.mailidpwd = "<smtp-password>"
+                    _hospitaldto.mailidpwd = ConfigurationManager.AppSettings("FallbackMailPassword")
                     _hospitaldto.sslenable = 1
                 End If
                 ServerPath = Server.MapPath("~/Insurance/html/InsurancePreapproval.html")
