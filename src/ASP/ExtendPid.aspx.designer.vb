@@ -226,7 +226,7 @@ Namespace ASP
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        "))
             Dim __ctrl2 As Label = Me.__BuildControl__control17()
             __parser.AddParsedSubObject(__ctrl2)
-            __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                     <ItemStyle HorizontalAlign=""Left"" CssClass="""" Width=""9%"" />" & vbCrLf & "                                    "))
+            __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         End Sub
 
         <DebuggerNonUserCode()> _
@@ -285,6 +285,7 @@ Namespace ASP
         <DebuggerNonUserCode()> _
         Private Sub __BuildControl__control21(ByVal __ctrl As TableItemStyle)
             __ctrl.HorizontalAlign = HorizontalAlign.Left
+            __ctrl.Width = New Unit(9.0R, UnitType.Percentage)
         End Sub
 
         <DebuggerNonUserCode()> _
