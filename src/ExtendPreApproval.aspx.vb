@@ -58,7 +58,6 @@ Public Class NS_DailyVisitEntry
     Protected WithEvents hidFolderName As Global.System.Web.UI.HtmlControls.HtmlInputHidden
     Protected WithEvents DailyVisitEntry As Global.System.Web.UI.HtmlControls.HtmlForm
 
-    Dim InsuranceSlNo As String
     Dim insurancename As String
     Dim tpaname As String
     Public decimalCount As Decimal
@@ -82,7 +81,7 @@ Public Class NS_DailyVisitEntry
         Dim insubll As New InsuranceBLL
         If IsPostBack = False Then
             Dim objhbll As New HospitalBLL
-            Dim objhdto As New HospitalDto
+            Dim objhdto As HospitalDto
             Dim hfilter As New Criteria
             objhdto = objhbll.Retrieve(hfilter)(0)
             decimalCount = Convert.ToDecimal(objhdto.HospitalDecimal)
@@ -104,11 +103,8 @@ Public Class NS_DailyVisitEntry
         Dim oGenFunctions As New GenFunction
 
         Dim objinsBLL As New InsuranceBLL
-        Dim objinsdto As New InsuranceDto
         Dim objptbll As New PatientBLL
         Dim dtInsPreAppList As DataTable
-        dtInsPreAppList = New DataTable
-        Dim costfilter As New Criteria
         Dim fDate As DateTime
         Dim tDate As DateTime
 
@@ -198,8 +194,6 @@ Public Class NS_DailyVisitEntry
         Try
             Dim dtpreappReqList As DataTable
             Dim objinsBll As New InsuranceBLL
-            dtpreappReqList = New DataTable
-            Dim oGenFunctions As New GenFunction
 
             dtpreappReqList = objinsBll.GetInsurancePreRequest(hdnPreReqNo.Value.Trim)
             If dtpreappReqList.Rows(0).Item("ExtendStatus") = "E" Then
@@ -285,7 +279,6 @@ Public Class NS_DailyVisitEntry
         Dim objBll As InsuranceBLL
         Dim ObjDto As InsurancePreRequestMasterDto
         Dim objCmn As GenFunction
-        Dim objGen As GenFunction
         'For mail triggering
         Dim objHospitalBll As HospitalBLL
         Dim ObjHospitalDtoList As List(Of HospitalDto)
@@ -296,15 +289,12 @@ Public Class NS_DailyVisitEntry
             objBll = New InsuranceBLL
             ObjDto = New InsurancePreRequestMasterDto
             objCmn = New GenFunction
-            objGen = New GenFunction
 
-            ObjHospitalDtoList = New List(Of HospitalDto)
             objHospitalBll = New HospitalBLL
             objCriteria = New Criteria
             objCriteria.GetCriteria()
             ObjHospitalDtoList = objHospitalBll.Retrieve(objCriteria)
             Dim mMailMessage1 As New MailMessage
-            Dim mMailMessage2 As New MailMessage
             Dim dtwebLink As DataTable
             dtwebLink = objBll.Getweblink
             If lblClaim.Value = "" Then
@@ -322,7 +312,7 @@ Public Class NS_DailyVisitEntry
                     ExtDate = DateTime.Today
                 End If
             End If
-            If txtExtndDate.Text <> "" AndAlso objGen.ConvertToDate(txtExtndDate.Text, ObjDto.ExtDate, "dd/MM/yyyy") = False Then
+            If txtExtndDate.Text <> "" AndAlso objCmn.ConvertToDate(txtExtndDate.Text, ObjDto.ExtDate, "dd/MM/yyyy") = False Then
                 Me.RunScript("ShowError('Warning','Enter Valid  Date');")
                 txtExtndDate.Focus()
                 Exit Sub
@@ -351,7 +341,6 @@ Public Class NS_DailyVisitEntry
 
             objBll.UpdateInsurencePreRequest(ObjDto, "Extend", "")
             Dim MailBody1 As String
-            Dim MailBody2 As String
             Dim builder As StringBuilder
             Dim ServerPath As String
             Dim fileDtls As FileInfo
@@ -367,10 +356,7 @@ Public Class NS_DailyVisitEntry
                 ServerPath = Server.MapPath("~/Insurance/html/InsurancePreapproval.html")
                 fileDtls = New FileInfo(ServerPath)
                 Dim objStreamReader1 As StreamReader = fileDtls.OpenText
-                MailBody1 = ""
-                MailBody2 = ""
                 MailBody1 = Server.HtmlDecode(objStreamReader1.ReadToEnd())
-                MailBody2 = MailBody1
                 objStreamReader1.Close()
 
                 builder = New StringBuilder
@@ -447,7 +433,6 @@ Public Class NS_DailyVisitEntry
                 Dim VisitDatestr1 As String = st1.ToString()
 
                 mMailMessage1.IsBodyHtml = True
-                mMailMessage2.IsBodyHtml = True
 
                 MailBody1 = Replace(MailBody1, "[Head]", HttpUtility.HtmlEncode(" Extend Pre Approval Requested Details - " + divLbl_PatientName.InnerText))
 
@@ -458,7 +443,7 @@ Public Class NS_DailyVisitEntry
                 MailBody1 = MailBody1.Replace("[Content1]", VisitDatestr1)
                 MailBody1 = MailBody1.Replace("[PrintDate]", DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture))
 
-                Dim tempDtInsurance As New DataTable
+                Dim tempDtInsurance As DataTable
                 Dim tempEmailTo As String = ""
 
                 If tpaname <> "" Then
@@ -495,8 +480,7 @@ Public Class NS_DailyVisitEntry
                                         Dim smtpmail As New SmtpClient(_hospitaldto.mailserverip)
                                         If _hospitaldto.mailidpwd <> "" Then
 
-                                            Dim BasicAuthenticationInfo = New Net.NetworkCredential(_hospitaldto.flashmail, _hospitaldto.mailidpwd)
-                                            smtpmail.Credentials = BasicAuthenticationInfo
+                                            smtpmail.Credentials = New Net.NetworkCredential(_hospitaldto.flashmail, _hospitaldto.mailidpwd)
                                         End If
 
                                         If _hospitaldto.sslenable.Trim = 1 Then
@@ -551,8 +535,7 @@ Public Class NS_DailyVisitEntry
                                         Dim smtpmail As New SmtpClient(_hospitaldto.mailserverip)
                                         If _hospitaldto.mailidpwd <> "" Then
 
-                                            Dim BasicAuthenticationInfo = New Net.NetworkCredential(_hospitaldto.flashmail, _hospitaldto.mailidpwd)
-                                            smtpmail.Credentials = BasicAuthenticationInfo
+                                            smtpmail.Credentials = New Net.NetworkCredential(_hospitaldto.flashmail, _hospitaldto.mailidpwd)
                                         End If
 
                                         If _hospitaldto.sslenable.Trim = 1 Then

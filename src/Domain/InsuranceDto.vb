@@ -1,6 +1,0 @@
-Namespace Cylaza.Sysatro.CAS.Domain
-
-    Public Class InsuranceDto
-    End Class
-
-End Namespace
