@@ -1,4 +1,4 @@
-' Issue 2: a signed-in user opens the page and sees the search form; one who is not signed in is sent to sign in.
+' A signed-in user opens the page and sees the search form; one who is not signed in is sent to sign in.
 <Collection("Site")>
 Public Class OpenPageTests
 

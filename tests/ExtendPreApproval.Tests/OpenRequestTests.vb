@@ -1,4 +1,4 @@
-' Issue 4: a click on a row opens that request for extension; Back returns to the list.
+' A click on a row opens that request for extension; Back returns to the list.
 <Collection("Site")>
 Public Class OpenRequestTests
 

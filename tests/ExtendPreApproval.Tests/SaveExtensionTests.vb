@@ -1,4 +1,4 @@
-' Issue 5: save the extension of an open request, and mail it to its TPA, or where it has none to its insurer.
+' Save the extension of an open request, and mail it to its TPA, or where it has none to its insurer.
 <Collection("Site")>
 Public Class SaveExtensionTests
 

@@ -1,4 +1,4 @@
-' Issue 3: search the approved pre-approval requests by name, patient ID and request dates.
+' Search the approved pre-approval requests by name, patient ID and request dates.
 <Collection("Site")>
 Public Class SearchTests
 
