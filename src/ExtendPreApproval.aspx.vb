@@ -430,7 +430,7 @@ Public Class NS_DailyVisitEntry
                 Dim htmlTextWriter1 As System.Web.UI.HtmlTextWriter = New System.Web.UI.HtmlTextWriter(stw1)
                 itemSummary1.RenderControl(htmlTextWriter1)
                 'Mail format
-                Dim VisitDatestr1 As String = st1.ToString()
+                Dim RequestTableHtml As String = st1.ToString()
 
                 mMailMessage1.IsBodyHtml = True
 
@@ -440,7 +440,7 @@ Public Class NS_DailyVisitEntry
                 MailBody1 = Replace(MailBody1, "[INSURANCEADDRESS]", _hospitaldto.HospitalAddress1 + ", " + _hospitaldto.HospitalAddress2 + _hospitaldto.HospitalAddress3 + ", " + _hospitaldto.HospitalAddress4)
                 MailBody1 = Replace(MailBody1, "[Date]", Date.Today.Date.ToString("dd/MMM/yyyy"))
 
-                MailBody1 = MailBody1.Replace("[Content1]", VisitDatestr1)
+                MailBody1 = MailBody1.Replace("[Content1]", RequestTableHtml)
                 MailBody1 = MailBody1.Replace("[PrintDate]", DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture))
 
                 Dim tempDtInsurance As DataTable
